@@ -1,0 +1,14 @@
+Option Strict On
+
+''' <summary>
+''' Stores the main form passed to the constructor; cannot be inherited.
+''' </summary>
+Friend NotInheritable Class MainFormHandle
+
+    Private mainForm As ScoopTheWeb.frmMain
+
+    Public Sub New(ByVal e As ScoopTheWeb.frmMain)
+        Me.mainForm = e
+    End Sub
+
+End Class
