@@ -132,7 +132,6 @@ Friend NotInheritable Class FindDialog
         For Each item As ListViewItem In frm.lvw_File.Items
             item.Selected = item.Text.IndexOf(text, StringComparison.CurrentCultureIgnoreCase) >= 0
         Next
-        frm.statusHelper.RefreshStatus()
     End Sub
 
 End Class

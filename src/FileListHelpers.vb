@@ -45,7 +45,6 @@ Friend NotInheritable Class ListPainter
         frm.FileBrowser._hoveredItem = item
         frm.FileBrowser._hoverIndex = item.Index
         item.Selected = True
-        frm.statusHelper.RefreshStatus()
     End Sub
 
     ''' <summary>Select All Files mode: selects every file.</summary>
@@ -57,7 +56,10 @@ Friend NotInheritable Class ListPainter
         frm.lvw_File.Invalidate()
     End Sub
 
-    ''' <summary>Gives a row the state of its new selection; a row flagged 1 keeps its state when it is left.</summary>
+    ''' <summary>
+    ''' Gives a row the state of its new selection, and counts the selection again; a row flagged 1
+    ''' keeps its state when it is left.
+    ''' </summary>
     Friend Sub HandleEvent(ByVal e As ListViewItemSelectionChangedEventArgs)
         If e.IsSelected Then
             States(e.ItemIndex) = AppSettings.ItemState.sel
@@ -65,6 +67,7 @@ Friend NotInheritable Class ListPainter
             States(e.ItemIndex) = AppSettings.ItemState.ini
         End If
         frm.lvw_File.Invalidate(e.Item.Bounds)
+        frm.statusHelper.RefreshStatus()
     End Sub
 
     Friend Sub ClearHover()

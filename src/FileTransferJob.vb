@@ -113,7 +113,7 @@ Friend NotInheritable Class ReloadWorker
 
     ''' <summary>
     ''' Refills the file list, in Details view with seven columns, and its selection states with the
-    ''' links of the folder selected in the folder list. File Size and Last Accessed are shown in the
+    ''' links of the folder selected in the folder list, and counts them. File Size and Last Accessed are shown in the
     ''' file search of SearchType only.
     ''' </summary>
     Friend Sub ShowItems()
@@ -140,6 +140,7 @@ Friend NotInheritable Class ReloadWorker
         End If
         list.EndUpdate()
         frm.FileBrowser._selectionStates = states
+        frm.statusHelper.RefreshStatus()
     End Sub
 
 End Class

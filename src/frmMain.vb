@@ -177,7 +177,6 @@ Namespace ScoopTheWeb
                 If lvw_Dir.SelectedItems.Count > 0 Then dragInfo.SourceIndex = lvw_Dir.SelectedIndices(0)
                 Call New ReloadWorker(Me).ShowItems()
                 lvw_File.Invalidate()
-                statusHelper.RefreshStatus()
             Catch ex As Exception
             End Try
         End Sub
@@ -230,7 +229,6 @@ Namespace ScoopTheWeb
                 If folder Is Nothing OrElse e.Effect = DragDropEffects.None Then Exit Sub
                 Dim job As New FileTransferJob(Me)
                 job.Execute(folder.SubItems(1).Text, If(e.Effect = DragDropEffects.Copy, TransferMode.Copy, TransferMode.Move))
-                statusHelper.RefreshStatus()
             Catch ex As Exception
                 AlertBox.ShowAlert(Title, ex.Message, AlertIcon.Critical, -1, -1, True)
             End Try
