@@ -209,7 +209,7 @@ Friend NotInheritable Class Dir_PasteToGr
             back = AppSettings.DragCopyColor
         End If
         e.Graphics.Clear(back)
-        TextRenderer.DrawText(e.Graphics, Dir_PasteTxt.Text, Dir_PasteTxt.Font, Dir_PasteTxt.ClientRectangle, Color.Black)
+        TextRenderer.DrawText(e.Graphics, Dir_PasteTxt.Text, Dir_PasteTxt.Font, Dir_PasteTxt.ClientRectangle, Color.Black, TextFormatFlags.SingleLine Or TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
     End Sub
 
 End Class

@@ -39,7 +39,7 @@ Friend NotInheritable Class FolderPickerDialog
 
     Public Sub New(ByVal frm As ScoopTheWeb.frmMain, ByVal sourceIndex As Integer)
         Text = "Content"
-        StartPosition = FormStartPosition.CenterParent
+        StartPosition = FormStartPosition.CenterScreen
         ShowInTaskbar = False
         Size = New Size(280, 320)
         For Each folder As ListViewItem In frm.lvw_Dir.Items

@@ -109,6 +109,7 @@ Friend NotInheritable Class ReloadWorker
             library.links.GoToRow(CInt(item.SubItems(6).Text))
             library.clipboard.AddRow(library.LinkPath(), library.links.GetParentId())
         Next
+        library.clipboard.View.Reload(True)
     End Sub
 
     ''' <summary>

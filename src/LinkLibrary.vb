@@ -117,16 +117,23 @@ End Class
 Friend NotInheritable Class ClipboardTable
     Inherits LibraryTable
 
-    ''' <summary>What shows the clipboard: the Paste item is enabled by the rows left after Reload.</summary>
+    ''' <summary>The menu item that shows whether there is anything to paste.</summary>
+    Friend PasteItem As ToolStripItem
+
+    ''' <summary>What shows the clipboard: PasteItem, which Reload enables while rows are left.</summary>
     Friend ReadOnly Property View As ClipboardTable
         Get
             Return Me
         End Get
     End Property
 
-    ''' <summary>Drops the entries whose file is gone, as after a cut was pasted, unless keepMissing.</summary>
+    ''' <summary>
+    ''' Drops the entries whose file is gone, as after a cut was pasted, unless keepMissing; then
+    ''' enables PasteItem while entries are left.
+    ''' </summary>
     Friend Sub Reload(ByVal keepMissing As Boolean)
         If Not keepMissing Then Rows.RemoveAll(Function(row) Not File.Exists(row(0)))
+        If PasteItem IsNot Nothing Then PasteItem.Enabled = RowCount() > 0
     End Sub
 
 End Class

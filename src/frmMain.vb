@@ -45,6 +45,8 @@ Namespace ScoopTheWeb
         Friend ReadOnly clsLicense As LicenseState
         Friend ReadOnly clsBrowsers As BrowserState
         Friend ReadOnly AlertBox As New AlertDialog()
+        ''' <summary>The effect the folder list chose for the drag over it.</summary>
+        Private _dropEffect As DragDropEffects
 
         Public Sub New()
             InitializeComponent()
@@ -63,6 +65,8 @@ Namespace ScoopTheWeb
             EditorToolbar1.SetHost(Me)
             _DropQueueBox.SetMainForm(Me)
             ActivationView1.SetMainForm(Me)
+            library.clipboard.PasteItem = FileBrowser.mnu_File_Paste
+            library.clipboard.View.Reload(True)
 
             For Each page As ViewPage In ViewTabs.TabPages
                 ImageLoader.SetImage(page.HoverButton, ImageResources.GetBitmap105(), AppSettings.HoverOffText)
@@ -73,6 +77,7 @@ Namespace ScoopTheWeb
                 item.Visible = True
             Next
             SearchType.SelectedIndex = 0
+            AddHandler FileBrowser.lvw_File.GiveFeedback, AddressOf lvw_File_GiveFeedback
         End Sub
 
 #Region " Other names "
@@ -189,7 +194,7 @@ Namespace ScoopTheWeb
         End Sub
 
 #Region " Drop on the folder list "
-        Private Sub lvw_Dir_DragOver(ByVal sender As Object, ByVal e As DragEventArgs) Handles lvw_Dir.DragEnter, lvw_Dir.DragOver
+        Friend Sub lvw_Dir_DragOver(ByVal sender As Object, ByVal e As DragEventArgs) Handles lvw_Dir.DragEnter, lvw_Dir.DragOver
             Try
                 If Not e.Data.GetDataPresent("lvw_Tubes") Then Exit Sub
                 Dim mouse As Point = lvw_Dir.PointToClient(New Point(e.X, e.Y))
@@ -197,18 +202,36 @@ Namespace ScoopTheWeb
                 If item IsNot dragInfo.DragItem Then dragInfo.EndDrag(lvw_Dir)
                 dragInfo.IsDragging = True
                 dragInfo.DragItem = item
-                ' Shift (4) or Ctrl (8) held copies.
+                ' Ctrl or Shift held copies.
                 If item Is Nothing OrElse item.ForeColor = AppSettings.ErrorColor OrElse item.SubItems(1).Text = FileBrowser._lastSelectedName Then
                     e.Effect = DragDropEffects.None
-                ElseIf (e.KeyState And 12) <> 0 Then
+                ElseIf (Control.ModifierKeys And (Keys.Control Or Keys.Shift)) <> Keys.None Then
                     e.Effect = DragDropEffects.Copy
                 Else
                     e.Effect = DragDropEffects.Move
                 End If
+                _dropEffect = e.Effect
                 Dim label As Dir_PasteToGr = My.Forms.Dir_PasteToGr
                 label.ClearTransfer()
                 label.Location = New Point(e.X + 16, e.Y + 16)
                 label.Visible = item IsNot Nothing
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' Mono hands GiveFeedback the first effect the drag allows, Copy, whatever the folder list
+        ''' chose; after the file list has set the floating label, this shows a move that was chosen.
+        ''' </summary>
+        Private Sub lvw_File_GiveFeedback(ByVal sender As Object, ByVal e As GiveFeedbackEventArgs)
+            Try
+                If dragInfo.DragItem Is Nothing OrElse _dropEffect <> DragDropEffects.Move OrElse e.Effect = DragDropEffects.Move Then Exit Sub
+                Dim label As Dir_PasteToGr = My.Forms.Dir_PasteToGr
+                label.Dir_PasteCopy = False
+                label.Dir_PasteMove = True
+                label.Dir_PasteTxt.Text = "Move " + dragInfo.DragItem.Text
+                dragInfo.DragItem.BackColor = AppSettings.DragMoveColor
+                dragInfo.DragMode = AppSettings.ItemState.dragMove
             Catch ex As Exception
             End Try
         End Sub
@@ -221,7 +244,7 @@ Namespace ScoopTheWeb
             End Try
         End Sub
 
-        Private Sub lvw_Dir_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles lvw_Dir.DragDrop
+        Friend Sub lvw_Dir_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles lvw_Dir.DragDrop
             Try
                 Dim folder As ListViewItem = dragInfo.DragItem
                 dragInfo.EndDrag(lvw_Dir)
