@@ -148,9 +148,10 @@ Friend NotInheritable Class FileActionHandler
         Me.frm = frm
     End Sub
 
-    ''' <summary>Close this tab.</summary>
+    ''' <summary>Close this tab; the page that is selected next is shown, which Mono leaves to a click.</summary>
     Friend Sub ExecuteTab1()
         frm.ViewTabs.TabPages.Remove(frm.ViewTabs.SelectedTab)
+        If frm.ViewTabs.SelectedTab IsNot Nothing Then frm.ViewTabs.SelectedTab.Show()
     End Sub
 
     ''' <summary>Navigate in new window: shows the selected file's text in a window of its own.</summary>

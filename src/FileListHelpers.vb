@@ -130,7 +130,7 @@ Friend NotInheritable Class StatusHelper
         Dim files As Integer = frm.lvw_File.Items.Count
         Dim selected As Integer = frm.lvw_File.SelectedItems.Count
         If files > 0 AndAlso selected = files Then
-            frm.StatusLabel.Text = "All " & files & " files selected"
+            frm.StatusLabel.Text = "All files selected: " & files
         Else
             frm.StatusLabel.Text = files & " files, " & selected & " selected"
         End If
@@ -157,32 +157,17 @@ Friend NotInheritable Class ListHelper
 End Class
 
 ''' <summary>
-''' Sends the file list's keys to the matching items of its menu.
+''' Sends the file list's keys to its menu: a key clicks the item whose shortcut it is, and Enter
+''' clicks Open.
 ''' </summary>
 Friend NotInheritable Class KeyRouter
 
     Friend Sub RouteKey(ByVal browser As FileBrowserControl, ByVal e As KeyEventArgs)
-        Dim item As ToolStripMenuItem = Nothing
-        Select Case e.KeyData
-            Case Keys.Control Or Keys.C
-                item = browser.mnu_File_Copy
-            Case Keys.Control Or Keys.X
-                item = browser.mnu_File_Cut
-            Case Keys.Control Or Keys.V
-                item = browser.mnu_File_Paste
-            Case Keys.Control Or Keys.A
-                item = browser.mnu_File_SelAll
-            Case Keys.Delete
-                item = browser.mnu_File_ToJunk
-            Case Keys.F2
-                item = browser.mnu_File_Rename
-            Case Keys.Enter
-                item = browser.mnu_File_Open
-        End Select
-        If item IsNot Nothing Then
-            e.Handled = True
-            item.PerformClick()
-        End If
+        Dim item As ToolStripMenuItem = browser.mnu_File.Items.OfType(Of ToolStripMenuItem)().FirstOrDefault(Function(i) i.ShortcutKeys = e.KeyData)
+        If e.KeyData = Keys.Enter Then item = browser.mnu_File_Open
+        If item Is Nothing Then Exit Sub
+        e.Handled = True
+        item.PerformClick()
     End Sub
 
 End Class

@@ -52,7 +52,7 @@ Public Class FileListTests
             frm.FileBrowser.mnu_File_SelAll.PerformClick()
             Assert.Equal(3, frm.lvw_File.SelectedItems.Count)
             Assert.All(frm.FileBrowser._selectionStates.Cast(Of AppSettings.ItemState), Sub(s) Assert.Equal(AppSettings.ItemState.sel, s))
-            Assert.Equal("All 3 files selected", frm.StatusLabel.Text)
+            Assert.Equal("All files selected: 3", frm.StatusLabel.Text)
         End Using
     End Sub
 
