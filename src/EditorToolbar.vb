@@ -169,6 +169,8 @@ Friend NotInheritable Class EditorToolbar
                                     End If
                                     str44 &= allstring.Substring(n6, 1)
                                 Next
+                                ' Without a break the run was copied to the end of the text.
+                                If Not str44.EndsWith(vbCrLf) Then Exit For
                                 n3 = 0
                             End If
                             If allstring.Substring(n4, 1) = " " Then n3 = 0

@@ -46,6 +46,15 @@ Friend Module Support
                End Sub)
     End Sub
 
+    ''' <summary>Answers the next file dialog with that path.</summary>
+    Friend Sub AnswerFile(ByVal path As String)
+        Answer(Sub(dialog)
+                   Dim name = FindControls(Of ComboBox)(dialog).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   name.Text = path
+                   dialog.AcceptButton.PerformClick()
+               End Sub)
+    End Sub
+
     ''' <summary>Answers the next alert with its accept button, and gives back its text.</summary>
     Friend Function AnswerAlert() As Func(Of String)
         Dim text As String = Nothing
@@ -57,13 +66,18 @@ Friend Module Support
     End Function
 
     Friend Function FindControl(Of T As Control)(ByVal parent As Control) As T
-        For Each child As Control In parent.Controls
-            If TypeOf child Is T Then Return CType(child, T)
-            Dim found As T = FindControl(Of T)(child)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
+        Return FindControls(Of T)(parent).FirstOrDefault()
     End Function
+
+    Friend Function FindControls(Of T As Control)(ByVal parent As Control) As IEnumerable(Of T)
+        Dim children = parent.Controls.Cast(Of Control)()
+        Return children.OfType(Of T)().Concat(children.SelectMany(Function(c) FindControls(Of T)(c)))
+    End Function
+
+    ''' <summary>Raises a control's event as its own code would, through its On method.</summary>
+    Friend Sub Raise(ByVal target As Control, ByVal onMethod As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
+    End Sub
 
     Friend Function SelectFiles(ByVal frm As ScoopTheWeb.frmMain, ByVal ParamArray names() As String) As ListView
         For Each item As ListViewItem In frm.lvw_File.Items
