@@ -206,7 +206,6 @@ Namespace ScoopTheWeb
             Me.ActivationView1.Anchor = System.Windows.Forms.AnchorStyles.None
             Me.ActivationView1.Location = New System.Drawing.Point(257, 80)
             Me.ActivationView1.Name = "ActivationView1"
-            Me.ActivationView1.Size = New System.Drawing.Size(486, 512)
             Me.ActivationView1.Visible = False
             '
             'PrintPreviewDialog1
