@@ -16,6 +16,19 @@ Friend NotInheritable Class ComponentActions
         ' Designer Notification end
     End Sub
 
+    ''' <summary>
+    ''' The button's Notes, read and written through its property descriptor, so the designer records
+    ''' the change.
+    ''' </summary>
+    Public Property Notes() As String
+        Get
+            Return CStr(TypeDescriptor.GetProperties(Component)("Notes").GetValue(Component))
+        End Get
+        Set(ByVal value As String)
+            TypeDescriptor.GetProperties(Component)("Notes").SetValue(Component, value)
+        End Set
+    End Property
+
     Public Overrides Function GetSortedActionItems() As DesignerActionItemCollection
         Dim returnValue As DesignerActionItemCollection = New DesignerActionItemCollection()
 

@@ -1,7 +1,7 @@
 ''' <summary>Open with the associated program or in Explorer, save, rename, find, close tab, new window.</summary>
 Public Class FileCommandTests
 
-    Private Shared ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs"))
+    Private Shared ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(FileCommandTests).Assembly.Location), "..", "..", "..", "..", "stubs"))
 
     ''' <summary>The main window whose library opens .html files with the open-with stand-in.</summary>
     Private Shared Function OpenWithViewer(ByVal ParamArray files() As String) As ScoopTheWeb.frmMain

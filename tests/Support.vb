@@ -1,5 +1,3 @@
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Opens the main window as the start does, on a data folder of its own, and answers the dialogs
 ''' that it shows.
