@@ -73,7 +73,10 @@ Friend Module AppSettings
     Friend Const Global_URLConvertKeyAPIvFivePoint As String = "activation/key-date"
     Friend Const Global_URLConvertKeyAPIvFivePointSchool As String = "activation/key-date-school"
 
-    ' The activation values; frmMain.SaveEncodedKey writes them to the registry.
+    ''' <summary>The activation values that the registry keeps, by the names of their fields here.</summary>
+    Friend ReadOnly RegistryValueNames() As String = {"Global_IDKey", "Global_IDSubName", "Global_IDEMail", "Global_IDEMailConfirm",
+                                                      "Global_IDActivatedDate", "Global_IDDateEnd", "Global_IDDateLastChecked", "Global_IDServerDate_Read"}
+
     Friend Global_IDKey As String = String.Empty
     Friend Global_IDSubName As String = String.Empty
     Friend Global_IDEMail As String = String.Empty
@@ -93,15 +96,20 @@ Friend Module AppSettings
         If config("DataFolder") <> String.Empty Then DataFolder = config("DataFolder")
 
         Dim registry As New RegistryStore()
-        Global_IDKey = ReadEncrypted(registry, "Global_IDKey")
-        Global_IDSubName = ReadEncrypted(registry, "Global_IDSubName")
-        Global_IDEMail = ReadEncrypted(registry, "Global_IDEMail")
-        Global_IDEMailConfirm = ReadEncrypted(registry, "Global_IDEMailConfirm")
-        Global_IDActivatedDate = ReadEncrypted(registry, "Global_IDActivatedDate")
-        Global_IDDateEnd = ReadEncrypted(registry, "Global_IDDateEnd")
-        Global_IDDateLastChecked = ReadEncrypted(registry, "Global_IDDateLastChecked")
-        Global_IDServerDate_Read = ReadEncrypted(registry, "Global_IDServerDate_Read")
+        For Each name As String In RegistryValueNames
+            RegistryValue(name) = ReadEncrypted(registry, name)
+        Next
     End Sub
+
+    ''' <summary>The activation value of one of RegistryValueNames.</summary>
+    Friend Property RegistryValue(ByVal name As String) As String
+        Get
+            Return CStr(GetType(AppSettings).GetField(name, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing))
+        End Get
+        Set(ByVal value As String)
+            GetType(AppSettings).GetField(name, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, value)
+        End Set
+    End Property
 
     ''' <summary>A registry value decrypted; empty when it is missing or does not decrypt.</summary>
     Private Function ReadEncrypted(ByVal registry As RegistryStore, ByVal name As String) As String

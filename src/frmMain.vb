@@ -126,14 +126,9 @@ Namespace ScoopTheWeb
 
         ''' <summary>Writes the activation values to the registry, encrypted.</summary>
         Friend Sub SaveEncodedKey()
-            clsRegistry.SaveVariable("Global_IDKey", RegistryEncrypt(AppSettings.Global_IDKey))
-            clsRegistry.SaveVariable("Global_IDSubName", RegistryEncrypt(AppSettings.Global_IDSubName))
-            clsRegistry.SaveVariable("Global_IDEMail", RegistryEncrypt(AppSettings.Global_IDEMail))
-            clsRegistry.SaveVariable("Global_IDEMailConfirm", RegistryEncrypt(AppSettings.Global_IDEMailConfirm))
-            clsRegistry.SaveVariable("Global_IDActivatedDate", RegistryEncrypt(AppSettings.Global_IDActivatedDate))
-            clsRegistry.SaveVariable("Global_IDDateEnd", RegistryEncrypt(AppSettings.Global_IDDateEnd))
-            clsRegistry.SaveVariable("Global_IDDateLastChecked", RegistryEncrypt(AppSettings.Global_IDDateLastChecked))
-            clsRegistry.SaveVariable("Global_IDServerDate_Read", RegistryEncrypt(AppSettings.Global_IDServerDate_Read))
+            For Each name As String In AppSettings.RegistryValueNames
+                clsRegistry.SaveVariable(name, RegistryEncrypt(AppSettings.RegistryValue(name)))
+            Next
         End Sub
 
         ''' <summary>Shows the activation screen over the main window.</summary>
