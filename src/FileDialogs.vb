@@ -77,7 +77,7 @@ Friend NotInheritable Class FileInfoDialog
 
     Friend Sub ShowInfo()
         If frm.lvw_File.SelectedItems.Count = 0 Then Exit Sub
-        frm.library.links.GoToRow(CInt(frm.lvw_File.SelectedItems(0).SubItems(6).Text))
+        frm.library.GoToLink(frm.lvw_File.SelectedItems(0))
         Dim file As String = frm.library.LinkPath()
         Dim name As String = InputBox("New name of the file:", "Rename", Path.GetFileName(file))
         If name = String.Empty OrElse name = Path.GetFileName(file) Then Exit Sub
@@ -113,7 +113,7 @@ Friend NotInheritable Class FolderBrowser
     ''' <summary>Copies the selected files to folder, over files of the same name.</summary>
     Friend Sub CopySelectedTo(ByVal folder As String)
         For Each item As ListViewItem In frm.lvw_File.SelectedItems
-            frm.library.links.GoToRow(CInt(item.SubItems(6).Text))
+            frm.library.GoToLink(item)
             File.Copy(frm.library.LinkPath(), Path.Combine(folder, frm.library.links.GetField(2)), True)
         Next
     End Sub
@@ -157,7 +157,7 @@ Friend NotInheritable Class FileActionHandler
     ''' <summary>Navigate in new window: shows the selected file's text in a window of its own.</summary>
     Friend Sub ExecuteTab2()
         If frm.lvw_File.SelectedItems.Count = 0 Then Exit Sub
-        frm.library.links.GoToRow(CInt(frm.lvw_File.SelectedItems(0).SubItems(6).Text))
+        frm.library.GoToLink(frm.lvw_File.SelectedItems(0))
         Dim page As New Form With {.Text = frm.library.links.GetField(0), .Size = New Size(640, 480)}
         page.Controls.Add(New RichTextBox With {.Dock = DockStyle.Fill, .ReadOnly = True, .Text = File.ReadAllText(frm.library.LinkPath())})
         page.Show(frm)

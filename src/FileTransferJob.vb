@@ -43,7 +43,7 @@ Friend NotInheritable Class FileTransferJob
             sources.AddRange(library.clipboard.Rows)
         Else
             For Each item As ListViewItem In frm.lvw_File.SelectedItems
-                library.links.GoToRow(CInt(item.SubItems(6).Text))
+                library.GoToLink(item)
                 sources.Add({library.LinkPath(), library.links.GetParentId()})
             Next
         End If
@@ -106,7 +106,7 @@ Friend NotInheritable Class ReloadWorker
         Dim library As LinkLibrary = frm.library
         library.clipboard.Clear()
         For Each item As ListViewItem In frm.lvw_File.SelectedItems
-            library.links.GoToRow(CInt(item.SubItems(6).Text))
+            library.GoToLink(item)
             library.clipboard.AddRow(library.LinkPath(), library.links.GetParentId())
         Next
         library.clipboard.View.Reload(True)

@@ -67,6 +67,11 @@ Friend NotInheritable Class LinkLibrary
         Return Path.Combine(AppSettings.DataFolder, folder(1))
     End Function
 
+    ''' <summary>Makes the link that a row of the file list shows the current links row.</summary>
+    Friend Sub GoToLink(ByVal item As ListViewItem)
+        links.GoToRow(CInt(item.SubItems(6).Text))
+    End Sub
+
     ''' <summary>The file of the current links row.</summary>
     Friend Function LinkPath() As String
         Return Path.Combine(GetFolderPath(links.GetParentId()), links.GetField(2))
