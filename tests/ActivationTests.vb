@@ -101,24 +101,23 @@ Public Class ActivationTests
         Using frm = OpenMainWindow()
             Dim view = frm.ActivationView1
             For Each button In {view.ActivateButton, view.ActDoActButton}
+                Dim clickAlerts = Function()
+                                      Dim alert = AnswerAlert()
+                                      Raise(button, "OnClick", EventArgs.Empty)
+                                      Return alert() IsNot Nothing
+                                  End Function
                 view.NameTextBox.Text = String.Empty
                 view.KeyTextBox.Text = "ABCD"
-                Dim alert = AnswerAlert()
-                Raise(button, "OnClick", EventArgs.Empty)
-                Assert.NotNull(alert())
+                Assert.True(clickAlerts())
 
                 view.NameTextBox.Text = "Ann"
                 view.KeyTextBox.Text = String.Empty
-                alert = AnswerAlert()
-                Raise(button, "OnClick", EventArgs.Empty)
-                Assert.NotNull(alert())
+                Assert.True(clickAlerts())
 
                 view.KeyTextBox.Text = "ABCD"
                 view.EmailCheckBox.Checked = True
                 view.EmailTextBox.Text = String.Empty
-                alert = AnswerAlert()
-                Raise(button, "OnClick", EventArgs.Empty)
-                Assert.NotNull(alert())
+                Assert.True(clickAlerts())
 
                 view.EmailCheckBox.Checked = False
                 For Each key In {"ABCD", "ABCD-EFGH-IJKL-MNOP-QRST-UVWX-YZ12"}
