@@ -207,8 +207,6 @@ Friend NotInheritable Class FileBrowserControl
             ' set.
             If Not _mainForm.keepSelection Then
                 _mainForm.listHelper.SetListState(False)
-                ' Lets pending messages run after SetListState, before the selection is cleared.
-                Application.DoEvents()
 
                 If Not _mainForm.isSelChanging Then
                     lvw_File.SelectedItems.Clear()

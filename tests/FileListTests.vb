@@ -19,6 +19,17 @@ Public Class FileListTests
     End Sub
 
     <Fact>
+    Public Sub AClickAfterAFileClickReachesWhatWasClicked()
+        Using frm = OpenMainWindow("a.html", "b.txt")
+            ClickAt(frm.lvw_File, InsideItem(frm.lvw_File.Items(1)))
+            Assert.Equal("2 files, 1 selected", frm.StatusLabel.Text)
+            ClickAt(frm.lvw_Dir, InsideItem(frm.lvw_Dir.Items(1)))
+            Assert.True(frm.lvw_Dir.Items(1).Selected)
+            Assert.Equal(0, frm.lvw_File.Items.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub HoverModeSelectsTheFilesUnderTheMouse()
         Using frm = OpenMainWindow("a.html", "b.txt", "c.htm")
             Dim browser = frm.FileBrowser

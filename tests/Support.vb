@@ -77,6 +77,22 @@ Friend Module Support
         GetType(Control).GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
     End Sub
 
+    ''' <summary>Clicks at a point of a control as a hand does, through the X server, and lets the window answer.</summary>
+    Friend Sub ClickAt(ByVal target As Control, ByVal point As Point)
+        Dim screen = target.PointToScreen(point)
+        Process.Start("xdotool", String.Format("mousemove {0} {1} sleep 0.3 click 1", screen.X, screen.Y)).WaitForExit()
+        Dim answered = DateTime.Now.AddSeconds(1)
+        While DateTime.Now < answered
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+    End Sub
+
+    ''' <summary>A point inside an item of a list, as a hand would click it.</summary>
+    Friend Function InsideItem(ByVal item As ListViewItem) As Point
+        Return New Point(item.Bounds.Left + 10, item.Bounds.Top + item.Bounds.Height \ 2)
+    End Function
+
     Friend Function SelectFiles(ByVal frm As ScoopTheWeb.frmMain, ByVal ParamArray names() As String) As ListView
         For Each item As ListViewItem In frm.lvw_File.Items
             item.Selected = names.Contains(item.Text)
