@@ -228,6 +228,11 @@ Friend NotInheritable Class EditorToolbar
         Dim topMargin As Single = ev.MarginBounds.Top
         Dim line As String = Nothing
 
+        ' The page is laid out in hundredths of an inch, but a printer's Graphics on Unix draws a
+        ' unit as a point (1/72 in) and is kept from page to page: scale it anew on each page.
+        If Environment.OSVersion.Platform = PlatformID.Unix AndAlso Not CType(sender, PrintDocument).PrintController.IsPreview Then
+            ev.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+        End If
         ' With a margin height of 960 and a line height of 16, 60 lines fit on a page.
         linesPerPage = ev.MarginBounds.Height / printFont.GetHeight(ev.Graphics)
 

@@ -107,6 +107,25 @@ Public Class TextAreaTests
     End Sub
 
     <Fact>
+    Public Sub APrintedPageHoldsEveryLineItLaysOut()
+        Dim text = String.Join(vbCrLf, Enumerable.Range(1, 200).Select(Function(i) "line " & i))
+        Dim ps = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".PS")
+        Using frm = OpenMainWindow("long.txt=" & text)
+            SelectFiles(frm, "long.txt")
+            Answer(Sub(dialog)
+                       FindControls(Of CheckBox)(dialog).First(Function(c) c.Text.Replace("&", "") = "Print to file").Checked = True
+                       AnswerFile(ps)
+                       dialog.AcceptButton.PerformClick()
+                   End Sub)
+            frm.EditorToolbar1.ShowPrintDialog(Nothing, EventArgs.Empty)
+        End Using
+        ' Ghostscript gives back the text that lies on the pages.
+        Dim gs = Process.Start(New ProcessStartInfo("gs", "-q -sDEVICE=txtwrite -o - " & ps) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim printed = gs.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim())
+        Assert.Equal(text.Split({vbCrLf}, StringSplitOptions.None), printed)
+    End Sub
+
+    <Fact>
     Public Sub PrintingWrapsLongRunsAtTheirFirstBreakAfterNinetyFiveCharacters()
         Dim dashed = String.Concat(Enumerable.Repeat("abcd-", 40))
         Dim slashed = String.Concat(Enumerable.Repeat("abc/", 40))
