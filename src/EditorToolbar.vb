@@ -198,6 +198,7 @@ Friend NotInheritable Class EditorToolbar
                         ' A new PrintDocument per call keeps pd_PrintPage attached once.
                         pd = New PrintDocument()
 
+                        AddHandler pd.BeginPrint, AddressOf pd_BeginPrint
                         AddHandler pd.PrintPage, AddressOf pd_PrintPage
 
 
@@ -217,8 +218,17 @@ Friend NotInheritable Class EditorToolbar
     End Sub
 
     ''' <summary>
-    ''' Called once per page and reads on from where the last page stopped, since streamToPrint is
-    ''' never rewound. Another page is requested only while a read returned a line.
+    ''' Rewinds streamToPrint at the start of each print run, so a printout after the preview reads
+    ''' the text from its first line again.
+    ''' </summary>
+    Private Sub pd_BeginPrint(ByVal sender As Object, ByVal ev As PrintEventArgs)
+        streamToPrint.DiscardBufferedData()
+        streamToPrint.BaseStream.Position = 0
+    End Sub
+
+    ''' <summary>
+    ''' Called once per page and reads on from where the last page stopped. Another page is
+    ''' requested only while lines are left to read.
     ''' </summary>
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
 
@@ -248,7 +258,7 @@ Friend NotInheritable Class EditorToolbar
             stringFormat.Dispose()
             count += 1
         End While
-        If (Not line Is Nothing) Then
+        If streamToPrint.Peek() <> -1 Then
             ev.HasMorePages = True
         Else
             ev.HasMorePages = False
@@ -308,20 +318,24 @@ Friend NotInheritable Class EditorToolbar
             If SearchPosition = -1 Then
                 SearchPosition = 0
             End If
-            ' After a match the selection starts one character before the word, so SelectionStart
-            ' + 1 is the word's first letter and the scan at 446 begins one past it, which keeps
-            ' the same word from matching again.
-            SearchPosition = Host.RichTextBox1.SelectionStart + 1
+            ' The scan starts at the caret. After a match the selection starts one character
+            ' before the word, so the scan starts one past the word's first letter, which keeps the
+            ' same word from matching again.
+            SearchPosition = Host.RichTextBox1.SelectionStart
+            If Host.RichTextBox1.SelectionLength > 0 Then SearchPosition += 2
             Dim foundword As Boolean = False
             Dim ucase As String = Host.RichTextBox1.Text.ToUpper
-            For n As Integer = SearchPosition + 1 To ucase.Length - 1
+            For n As Integer = SearchPosition To ucase.Length - 1
+                ' A word starts only at the start of the text or after a non-letter, so the rest of
+                ' a word the scan starts inside is passed over.
+                If n > 0 AndAlso ucase.Substring(n - 1, 1) >= "A" AndAlso ucase.Substring(n - 1, 1) <= "Z" Then Continue For
                 Dim separatedword As String = String.Empty
-                For n2 As Integer = n To ucase.Length - 1
+                For n2 As Integer = n To ucase.Length
 
 
-                    ' Only a run of A-Z ended by a non-letter becomes a word; when n itself is a
-                    ' non-letter the word is empty and n just moves on.
-                    If ucase.Substring(n2, 1) < "A" Or ucase.Substring(n2, 1) > "Z" Then
+                    ' Only a run of A-Z ended by a non-letter or by the end of the text becomes a
+                    ' word; when n itself is a non-letter the word is empty and n just moves on.
+                    If n2 = ucase.Length OrElse (ucase.Substring(n2, 1) < "A" Or ucase.Substring(n2, 1) > "Z") Then
                         separatedword = ucase.Substring(n, n2 - n)
                         startWord = n
                         wordLength = separatedword.Length
@@ -337,17 +351,17 @@ Friend NotInheritable Class EditorToolbar
                 If foundword = True Then
                     If ckey_Locationwordfind > -1 Then
                         ' The highlight spans one character on each side of the word: CAT at index
-                        ' 10 gives start 9, length 5. The saved start and length rebuild that span
-                        ' to restore the old colours.
-                        Host.RichTextBox1.SelectionStart = ckey_Locationwordfind - 1
-                        Host.RichTextBox1.SelectionLength = ckey_Locationwordfindlength + 2
+                        ' 10 gives start 9, length 5; at the start of the text it starts on the word.
+                        ' The saved start and length rebuild that span to restore the old colours.
+                        Host.RichTextBox1.SelectionStart = Math.Max(ckey_Locationwordfind - 1, 0)
+                        Host.RichTextBox1.SelectionLength = ckey_Locationwordfind + ckey_Locationwordfindlength + 1 - Host.RichTextBox1.SelectionStart
                         Host.RichTextBox1.SelectionBackColor = AppSettings.TextBackColor
                         Host.RichTextBox1.SelectionColor = Color.White
                     End If
-                    Host.RichTextBox1.SelectionStart = startWord - 1
+                    Host.RichTextBox1.SelectionStart = Math.Max(startWord - 1, 0)
                     ckey_Locationwordfind = startWord
                     foundword = True
-                    Host.RichTextBox1.SelectionLength = separatedword.Length + 2
+                    Host.RichTextBox1.SelectionLength = startWord + separatedword.Length + 1 - Host.RichTextBox1.SelectionStart
                     Host.RichTextBox1.SelectionBackColor = Color.Yellow
                     Host.RichTextBox1.SelectionColor = Color.Black
                     ts_text_FindPrev.Enabled = True
@@ -422,8 +436,8 @@ Friend NotInheritable Class EditorToolbar
                 Next
                 If foundword = True Then
                     If ckey_Locationwordfind > -1 Then
-                        Host.RichTextBox1.SelectionStart = ckey_Locationwordfind - 1
-                        Host.RichTextBox1.SelectionLength = ckey_Locationwordfindlength + 2
+                        Host.RichTextBox1.SelectionStart = Math.Max(ckey_Locationwordfind - 1, 0)
+                        Host.RichTextBox1.SelectionLength = ckey_Locationwordfind + ckey_Locationwordfindlength + 1 - Host.RichTextBox1.SelectionStart
 
                         Host.RichTextBox1.SelectionBackColor = AppSettings.TextBackColor
                         Host.RichTextBox1.SelectionColor = Color.White

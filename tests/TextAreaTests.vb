@@ -70,6 +70,18 @@ Public Class TextAreaTests
             Assert.True(toolbar.ts_text_Findnext.Enabled)
             Raise(toolbar, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Shift Or Keys.N))
             Assert.EndsWith("dog", frm.RichTextBox1.SelectedText)
+
+            ' From the caret at the start the first word is found, and the rest of a found word is
+            ' no word of its own.
+            frm.FindWriteIndex.strArray.Clear()
+            frm.FindWriteIndex.strArray.AddRange({"the", "he"})
+            frm.RichTextBox1.Select(0, 0)
+            Dim starts As New List(Of Integer)
+            For i = 1 To 3
+                toolbar.FindNext(Nothing, EventArgs.Empty)
+                starts.Add(frm.RichTextBox1.SelectionStart)
+            Next
+            Assert.Equal({0, 14, 61}, starts)
         End Using
     End Sub
 
@@ -94,15 +106,21 @@ Public Class TextAreaTests
         Dim text = String.Join(vbCrLf, Enumerable.Range(1, 150).Select(Function(i) "line " & i))
         Using frm = OpenMainWindow("long.txt=" & text)
             SelectFiles(frm, "long.txt")
-            Assert.True(PrintPages(frm) > 1)
+            Dim pages = PrintPages(frm)
+            Assert.True(pages > 1)
             Assert.Equal(text, LastPrintCopy().TrimEnd())
             Dim previewed = False
+            Dim printed As New PreviewPrintController()
             Answer(Sub(dialog)
                        previewed = dialog Is frm.PrintPreviewDialog1
+                       ' The preview's Print, as on Windows, prints its document once more.
+                       frm.PrintPreviewDialog1.Document.PrintController = printed
+                       frm.PrintPreviewDialog1.Document.Print()
                        dialog.Close()
                    End Sub)
             frm.EditorToolbar1.ShowPrintPreview(Nothing, EventArgs.Empty)
             Assert.True(previewed)
+            Assert.Equal(pages, printed.GetPreviewPageInfo().Length)
         End Using
     End Sub
 
