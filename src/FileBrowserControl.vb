@@ -98,25 +98,28 @@ Friend NotInheritable Class FileBrowserControl
 
     Private Sub lvw_File_DrawColumnHeader(ByVal s As Object, ByVal e As System.Windows.Forms.DrawListViewColumnHeaderEventArgs) Handles lvw_File.DrawColumnHeader
 
+        Dim brush As New SolidBrush(e.ForeColor)
         Try
             e.DrawBackground()
             ' Owner drawing means every header is painted here. Columns 3 and 4 get text only when
             ' SearchType index 5 is selected; otherwise they show the background alone. Column 1
             ' takes its text from AppSettings, not from the header.
             If e.ColumnIndex = 0 Then
-                e.Graphics.DrawString(e.Header.Text, e.Font, New SolidBrush(e.ForeColor), e.Bounds.X + 8, e.Bounds.Y + 3)
+                e.Graphics.DrawString(e.Header.Text, e.Font, brush, e.Bounds.X + 8, e.Bounds.Y + 3)
             ElseIf e.ColumnIndex = 1 Then
-                e.Graphics.DrawString(AppSettings.PathColumnText, e.Font, New SolidBrush(e.ForeColor), e.Bounds.X + 8, e.Bounds.Y + 3)
+                e.Graphics.DrawString(AppSettings.PathColumnText, e.Font, brush, e.Bounds.X + 8, e.Bounds.Y + 3)
             ElseIf e.ColumnIndex = 2 Then
-                e.Graphics.DrawString("File Name", e.Font, New SolidBrush(e.ForeColor), e.Bounds.X + 8, e.Bounds.Y + 3)
+                e.Graphics.DrawString("File Name", e.Font, brush, e.Bounds.X + 8, e.Bounds.Y + 3)
             ElseIf e.ColumnIndex = 3 And _mainForm.SearchType.SelectedIndex = 5 Then
-                e.Graphics.DrawString("File Size", e.Font, New SolidBrush(e.ForeColor), e.Bounds.X + 8, e.Bounds.Y + 3)
+                e.Graphics.DrawString("File Size", e.Font, brush, e.Bounds.X + 8, e.Bounds.Y + 3)
             ElseIf e.ColumnIndex = 4 And _mainForm.SearchType.SelectedIndex = 5 Then
-                e.Graphics.DrawString("Last Accessed", e.Font, New SolidBrush(e.ForeColor), e.Bounds.X + 8, e.Bounds.Y + 3)
+                e.Graphics.DrawString("Last Accessed", e.Font, brush, e.Bounds.X + 8, e.Bounds.Y + 3)
             End If
 
         Catch ex As Exception
 
+        Finally
+            brush.Dispose()
         End Try
     End Sub
 
@@ -621,7 +624,8 @@ Friend NotInheritable Class FileBrowserControl
                 _mainForm.Enabled = True
                 _mainForm.Cursor = Cursors.Arrow
             Catch ex As Exception
-
+                ' The outer Catch enables the main form again.
+                Throw
             Finally
                 picker.Dispose()
                 picker = Nothing
@@ -747,7 +751,8 @@ Friend NotInheritable Class FileBrowserControl
 
     Friend Sub ProcessQueuedFile(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Paste.Click
         Try
-            If _mainForm.library.clipboard.RowCount() > 0 Then
+            ' The files are pasted into the folder selected in lvw_Dir: with none, nothing is pasted.
+            If _mainForm.library.clipboard.RowCount() > 0 AndAlso _mainForm.lvw_Dir.SelectedItems.Count > 0 Then
                 _mainForm.Cursor = Cursors.WaitCursor
                 _mainForm.library.clipboard.GoToRow(0)
 
@@ -973,9 +978,9 @@ Friend NotInheritable Class FileBrowserControl
                 End If
 
                 If DefProg Then
-                    ' Builds the program path, a space, then the file path in quotes, for example
-                    ' viewer.exe "D:\docs\a.pdf". Only the file path is quoted.
-                    myNewProcess = app_path + " """ + noe + """"
+                    ' Builds the program path in quotes, a space, then the file path in quotes, for
+                    ' example "C:\Program Files\viewer.exe" "D:\docs\a.pdf".
+                    myNewProcess = """" + app_path + """ """ + noe + """"
                     Shell(myNewProcess, AppWinStyle.NormalFocus)
                 Else
                     ' Explorer opens the containing folder, not the file itself.

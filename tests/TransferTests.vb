@@ -15,6 +15,10 @@ Public Class TransferTests
 
             SelectFiles(frm, "a.html")
             browser.mnu_File_Copy.PerformClick()
+            ' With no folder selected nothing is pasted, and the wait ends.
+            frm.lvw_Dir.SelectedItems.Clear()
+            browser.mnu_File_Paste.PerformClick()
+            Assert.Equal(Cursors.Arrow, frm.Cursor)
             frm.lvw_Dir.Items(1).Selected = True
             browser.mnu_File_Paste.PerformClick()
             Assert.Equal({"a.html", "b.txt"}, Names("Favorites"))
