@@ -33,6 +33,7 @@ Public NotInheritable Class UrlSafeCipher
             key = Nothing
             cipher = Nothing
         End Try
-        Return decrypted.ToText()
+        ' A value that does not decrypt, as when it is cut short, gives back an empty text.
+        Return If(decrypted Is Nothing, String.Empty, decrypted.ToText())
     End Function
 End Class

@@ -184,6 +184,7 @@ Public Class ActivationTests
                               End Sub)
         Assert.Contains(encrypted, Function(t) t.Item2.Contains("$") OrElse t.Item2.Contains("_"))
         Assert.Equal(encrypted(0).Item2, UrlSafeCipher.UrlSafeEncrypt(encrypted(0).Item1))
+        Assert.Equal(String.Empty, UrlSafeCipher.UrlSafeDecrypt(encrypted(0).Item2.Substring(1)))
     End Sub
 
     <Fact>
