@@ -35,10 +35,10 @@ Friend NotInheritable Class FileBrowserControl
     Friend _contentDialog As FileInfoDialog
     Friend _folderBrowser As FolderBrowser
     Private _shadowed As Boolean = False
-    Friend _compactSortKeys() As String = {CStr(340), CStr(135), CStr(120)}
-    Friend _fullSortKeys() As String = {CStr(300), CStr(135), CStr(120), CStr(70), CStr(50)}
-    Friend _compactSortKeysAlt() As String = {CStr(340), CStr(135), CStr(120)}
-    Friend _fullSortKeysAlt() As String = {CStr(300), CStr(135), CStr(120), CStr(70), CStr(50)}
+    Friend _compactColumnWidths() As String = {"340", "135", "120"}
+    Friend _fullColumnWidths() As String = {"300", "135", "120", "70", "50"}
+    Friend _compactColumnWidthsAlt() As String = {"340", "135", "120"}
+    Friend _fullColumnWidthsAlt() As String = {"300", "135", "120", "70", "50"}
 
     Public Sub New()
         Try
@@ -141,9 +141,8 @@ Friend NotInheritable Class FileBrowserControl
             ' catch leaves the states half reset.
             If lvw_File.Items.Count > 5000 Then
                 _mainForm.lvw_File.SelectedItems.Clear()
-                Dim bu1 As Integer = 0
-                For bu1 = 0 To lvw_File.Items.Count - 1
-                    _selectionStates(bu1) = AppSettings.ItemState.ini
+                For i As Integer = 0 To lvw_File.Items.Count - 1
+                    _selectionStates(i) = AppSettings.ItemState.ini
                 Next
                 _selectionStates(0) = AppSettings.ItemState.sel
                 lvw_File.Invalidate()
@@ -214,9 +213,8 @@ Friend NotInheritable Class FileBrowserControl
                 If Not _mainForm.isSelChanging Then
                     lvw_File.SelectedItems.Clear()
                     If Not _selectionStates Is Nothing Then
-                        Dim bu1 As Integer = 0
-                        For bu1 = 0 To _selectionStates.Count - 1
-                            _selectionStates(bu1) = AppSettings.ItemState.ini
+                        For i As Integer = 0 To _selectionStates.Count - 1
+                            _selectionStates(i) = AppSettings.ItemState.ini
                         Next
                         lvw_File.Invalidate()
                     End If
@@ -314,15 +312,15 @@ Friend NotInheritable Class FileBrowserControl
 
                 ' Sizes the floating label to the measured text, plus 10 pixels of height. The
                 ' Graphics object is disposed on this path only.
-                Dim i_img As Graphics = My.Forms.Dir_PasteToGr.Dir_PasteTxt.CreateGraphics()
-                Dim i_sStrSize As SizeF
-                i_sStrSize = i_img.MeasureString(My.Forms.Dir_PasteToGr.Dir_PasteTxt.Text, My.Forms.Dir_PasteToGr.Dir_PasteTxt.Font)
-                My.Forms.Dir_PasteToGr.Width = CInt(i_sStrSize.Width)
-                My.Forms.Dir_PasteToGr.Height = CInt(i_sStrSize.Height + 10)
+                Dim g As Graphics = My.Forms.Dir_PasteToGr.Dir_PasteTxt.CreateGraphics()
+                Dim textSize As SizeF
+                textSize = g.MeasureString(My.Forms.Dir_PasteToGr.Dir_PasteTxt.Text, My.Forms.Dir_PasteToGr.Dir_PasteTxt.Font)
+                My.Forms.Dir_PasteToGr.Width = CInt(textSize.Width)
+                My.Forms.Dir_PasteToGr.Height = CInt(textSize.Height + 10)
 
 
-                i_img.Dispose()
-                i_img = Nothing
+                g.Dispose()
+                g = Nothing
 
             End If
 
@@ -339,13 +337,13 @@ Friend NotInheritable Class FileBrowserControl
 
             ' Array sized to the selection count. With Option Strict Off, s is bound late as the
             ' ListView.
-            Dim si_ls_it(s.SelectedItems.Count - 1) As ListViewItem
+            Dim draggedItems(s.SelectedItems.Count - 1) As ListViewItem
             Dim i As Integer = 0
             Dim lvwi As ListViewItem
 
             _mainForm.txt_DragDrop.Text = String.Empty
             For Each lvwi In s.SelectedItems
-                si_ls_it(i) = lvwi
+                draggedItems(i) = lvwi
                 i = i + 1
             Next
 
@@ -371,7 +369,7 @@ Friend NotInheritable Class FileBrowserControl
             ' Drop targets must ask for the "lvw_Tubes" format to get the ListViewItem array. Copy
             ' and Move are both allowed, and GiveFeedback picks the cursor and drag mode from the
             ' current effect.
-            s.DoDragDrop(New DataObject("lvw_Tubes", si_ls_it), DragDropEffects.Copy Or DragDropEffects.Move)
+            s.DoDragDrop(New DataObject("lvw_Tubes", draggedItems), DragDropEffects.Copy Or DragDropEffects.Move)
 
         Catch ex As Exception
 
@@ -454,7 +452,7 @@ Friend NotInheritable Class FileBrowserControl
     ''' Always turns hover selection off, then updates the hover button for the current view only.
     ''' Other views keep their old image.
     ''' </summary>
-    Friend Sub ApplySelectionState(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Hover.Click
+    Friend Sub mnu_File_Hover_Click(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Hover.Click
         Try
             If _mainForm.isSelChanging = True Then Exit Sub
 
@@ -518,7 +516,7 @@ Friend NotInheritable Class FileBrowserControl
         Try
             _mainForm.Cursor = Cursors.WaitCursor
             Dim mode As TransferMode
-            Dim bu As FileTransferJob = New FileTransferJob(_mainForm)
+            Dim job As FileTransferJob = New FileTransferJob(_mainForm)
             mode = TransferMode.Move
             ' Ctrl or Shift held at the last key down turns the move into a copy. lastKeyArgs is
             ' cleared on key up, so only keys still held count.
@@ -527,7 +525,7 @@ Friend NotInheritable Class FileBrowserControl
             End If
             ' The destination is passed as text. This handler passes "0", and the junk handler
             ' passes "1".
-            bu.Execute(CStr(0), mode)
+            job.Execute("0", mode)
             _mainForm.isSelChanging = True
             _mainForm.statusHelper.RefreshStatus()
             lvw_File.Focus()
@@ -542,12 +540,12 @@ Friend NotInheritable Class FileBrowserControl
         Try
             _mainForm.Cursor = Cursors.WaitCursor
             Dim mode As TransferMode
-            Dim bu As FileTransferJob = New FileTransferJob(_mainForm)
+            Dim job As FileTransferJob = New FileTransferJob(_mainForm)
             mode = TransferMode.Move
             If _mainForm.lastKeyArgs IsNot Nothing AndAlso (_mainForm.lastKeyArgs.Control Or _mainForm.lastKeyArgs.Shift) Then
                 mode = TransferMode.Copy
             End If
-            bu.Execute(CStr(1), mode)
+            job.Execute("1", mode)
             _mainForm.statusHelper.RefreshStatus()
             _mainForm.isSelChanging = True
             lvw_File.Focus()
@@ -601,14 +599,14 @@ Friend NotInheritable Class FileBrowserControl
                     _mainForm.Cursor = Cursors.WaitCursor
                     Application.DoEvents()
                     Dim mode As TransferMode
-                    Dim bu As FileTransferJob = New FileTransferJob(_mainForm)
+                    Dim job As FileTransferJob = New FileTransferJob(_mainForm)
                     mode = TransferMode.Move
                     If picker.FolderView.lastKeyArgs IsNot Nothing AndAlso (picker.FolderView.lastKeyArgs.Control Or picker.FolderView.lastKeyArgs.Shift) Then
                         mode = TransferMode.Copy
                     End If
                     ' Needs a selected folder in the picker whenever it was not cancelled.
                     ' Otherwise SelectedItems(0) throws.
-                    bu.Execute(picker.FolderView.lvw_Folders.SelectedItems(0).SubItems(1).Text, mode)
+                    job.Execute(picker.FolderView.lvw_Folders.SelectedItems(0).SubItems(1).Text, mode)
                     _mainForm.Cursor = Cursors.Arrow
                 End If
                 picker.Cancelled = False
@@ -646,17 +644,17 @@ Friend NotInheritable Class FileBrowserControl
     ''' Copy, which the Paste handler then uses. isRefreshing is set to 1 around the load with a
     ''' volatile write so other code reading it sees the change.
     ''' </summary>
-    Friend Sub RefreshFileList(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Copy.Click
-        Dim bu As ReloadWorker
+    Friend Sub mnu_File_Copy_Click(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Copy.Click
+        Dim worker As ReloadWorker
         Try
             _mainForm.Cursor = Cursors.WaitCursor
             _mainForm.statusHelper.BeginUpdate()
-            bu = New ReloadWorker(_mainForm)
+            worker = New ReloadWorker(_mainForm)
             Thread.VolatileWrite(_mainForm.isRefreshing, 1)
 
-            bu.LoadItems()
+            worker.LoadItems()
 
-            bu.ShowItems()
+            worker.ShowItems()
             Thread.VolatileWrite(_mainForm.isRefreshing, 0)
             _mainForm.transferMode = TransferMode.Copy
 
@@ -683,9 +681,7 @@ Friend NotInheritable Class FileBrowserControl
                 mnu_File_Paste.Enabled = True
             End If
 
-            Dim qw As String = Me.GetFileTypeLabel()
-
-            mnu_File_Open.Text = qw
+            mnu_File_Open.Text = Me.GetFileTypeLabel()
 
         Catch ex As Exception
 
@@ -724,13 +720,13 @@ Friend NotInheritable Class FileBrowserControl
         Return label
     End Function
 
-    Friend Sub ReloadSelectedFolder(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Cut.Click
+    Friend Sub mnu_File_Cut_Click(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Cut.Click
         Try
             _mainForm.Cursor = Cursors.WaitCursor
             _mainForm.statusHelper.BeginUpdate()
-            Dim bu As ReloadWorker = New ReloadWorker(_mainForm)
-            bu.LoadItems()
-            bu.ShowItems()
+            Dim worker As ReloadWorker = New ReloadWorker(_mainForm)
+            worker.LoadItems()
+            worker.ShowItems()
             ' Wired to the Cut menu item. It reloads like the Copy handler, but sets transferMode
             ' to Move for the next paste.
             _mainForm.transferMode = TransferMode.Move
@@ -749,26 +745,26 @@ Friend NotInheritable Class FileBrowserControl
         End Try
     End Sub
 
-    Friend Sub ProcessQueuedFile(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Paste.Click
+    Friend Sub mnu_File_Paste_Click(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Paste.Click
         Try
             ' The files are pasted into the folder selected in lvw_Dir: with none, nothing is pasted.
             If _mainForm.library.clipboard.RowCount() > 0 AndAlso _mainForm.lvw_Dir.SelectedItems.Count > 0 Then
                 _mainForm.Cursor = Cursors.WaitCursor
                 _mainForm.library.clipboard.GoToRow(0)
 
-                Dim f_nv As Boolean = True
+                Dim isOtherFolder As Boolean = True
 
                 ' In Move mode, pasting into the same folder the clipboard entry came from is
                 ' skipped. Reading lvw_Dir.SelectedItems(0) requires a folder to be selected in
                 ' that list.
                 If _mainForm.transferMode = TransferMode.Move And _mainForm.library.clipboard.GetField(1) = _mainForm.lvw_Dir.SelectedItems.Item(0).SubItems(1).Text Then
-                    f_nv = False
+                    isOtherFolder = False
                 End If
 
-                If f_nv Then
-                    Dim bu As FileTransferJob = New FileTransferJob(_mainForm)
+                If isOtherFolder Then
+                    Dim job As FileTransferJob = New FileTransferJob(_mainForm)
 
-                    If bu.Execute(_mainForm.library.clipboard.GetField(0), _mainForm.transferMode, AppSettings.DefaultNavigation) Then
+                    If job.Execute(_mainForm.library.clipboard.GetField(0), _mainForm.transferMode, AppSettings.DefaultNavigation) Then
                         ' The clipboard view is reloaded only when the transfer reports success.
                         _mainForm.library.clipboard.View.Reload(False)
                     End If
@@ -836,15 +832,15 @@ Friend NotInheritable Class FileBrowserControl
 
     Private Sub mnu_File_Tab1_Click(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Tab1.Click
         Try
-            Dim bu As FileActionHandler = New FileActionHandler(_mainForm)
+            Dim handler As FileActionHandler = New FileActionHandler(_mainForm)
             ' Only the Web, WebStack and Search views act; any other view does nothing.
-            Select Case _mainForm.navigationView
+            Select Case _mainForm.currentView
                 Case AppSettings.ViewMode.WebStack
-                    bu.ExecuteTab1()
+                    handler.ExecuteTab1()
                 Case AppSettings.ViewMode.Search
-                    bu.ExecuteTab1()
+                    handler.ExecuteTab1()
                 Case AppSettings.ViewMode.Web
-                    bu.ExecuteTab1()
+                    handler.ExecuteTab1()
             End Select
         Catch ex As Exception
 
@@ -853,14 +849,14 @@ Friend NotInheritable Class FileBrowserControl
 
     Private Sub mnu_File_Tab2_Click(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Tab2.Click
         Try
-            Dim bu As FileActionHandler = New FileActionHandler(_mainForm)
-            Select Case _mainForm.navigationView
+            Dim handler As FileActionHandler = New FileActionHandler(_mainForm)
+            Select Case _mainForm.currentView
                 Case AppSettings.ViewMode.WebStack
-                    bu.ExecuteTab2()
+                    handler.ExecuteTab2()
                 Case AppSettings.ViewMode.Search
-                    bu.ExecuteTab2()
+                    handler.ExecuteTab2()
                 Case AppSettings.ViewMode.Web
-                    bu.ExecuteTab2()
+                    handler.ExecuteTab2()
             End Select
         Catch ex As Exception
 
@@ -885,7 +881,7 @@ Friend NotInheritable Class FileBrowserControl
 #Region " Open Physical File "
     Private Sub mnu_File_Open_Click(ByVal s As Object, ByVal e As System.EventArgs) Handles mnu_File_Open.Click
         Try
-            CheckAndRefreshFiles(Nothing, Nothing)
+            lvw_File_DoubleClick(Nothing, Nothing)
         Catch ex As Exception
 
         End Try
@@ -915,7 +911,7 @@ Friend NotInheritable Class FileBrowserControl
         End Try
     End Sub
 
-    Friend Sub CheckAndRefreshFiles(ByVal s As Object, ByVal e As System.EventArgs) Handles lvw_File.DoubleClick
+    Friend Sub lvw_File_DoubleClick(ByVal s As Object, ByVal e As System.EventArgs) Handles lvw_File.DoubleClick
         Try
             ' Double-click, and the Open menu through it, does nothing while the programs table is
             ' empty.
@@ -927,19 +923,17 @@ Friend NotInheritable Class FileBrowserControl
         End Try
     End Sub
 
-    Private Sub OpenPhysicalFile(ByVal DefProg As Boolean)
-        Dim nf_dt As String
-        Dim app_path As String
+    Private Sub OpenPhysicalFile(ByVal withProgram As Boolean)
+        Dim programPath As String
         Dim ext As String
-        Dim noe As String
+        Dim filePath As String
         Dim i As Integer
-        Dim myNewProcess As String
+        Dim commandLine As String
         Try
             If _mainForm.lvw_File.SelectedItems.Count > 0 Then
                 _mainForm.Cursor = Cursors.WaitCursor
 
-                nf_dt = String.Empty
-                app_path = String.Empty
+                programPath = String.Empty
                 ' The seventh sub-item holds the row index into the links table, read with CInt.
                 _mainForm.library.links.GoToRow(CInt(_mainForm.lvw_File.SelectedItems.Item(0).SubItems(6).Text))
                 ext = Path.GetExtension(_mainForm.library.links.GetField(2))
@@ -955,36 +949,36 @@ Friend NotInheritable Class FileBrowserControl
                 For i = 0 To _mainForm.library.programs.RowCount() - 1
                     _mainForm.library.programs.GoToRow(i)
                     If _mainForm.library.programs.GetField(1).ToUpper() = ext.ToUpper() Then
-                        app_path = _mainForm.library.programs.GetField(3)
+                        programPath = _mainForm.library.programs.GetField(3)
                     End If
                 Next
 
                 ' Full path is the folder path of the link's parent, a backslash, then link field
                 ' 2.
-                noe = _mainForm.library.GetFolderPath(CStr(_mainForm.library.links.GetParentId())) + "\" + _mainForm.library.links.GetField(2)
+                filePath = _mainForm.library.GetFolderPath(_mainForm.library.links.GetParentId()) + "\" + _mainForm.library.links.GetField(2)
 
                 ' A missing association is reported before a missing file. Both stop here and
                 ' restore the cursor.
-                If app_path = String.Empty Then
+                If programPath = String.Empty Then
                     _mainForm.AlertBox.ShowAlert("Unknown extension", "No program is associated with the extension " + ext + ".", AlertIcon.Stop, -1, -1, True)
                     _mainForm.Cursor = Cursors.Arrow
                     Exit Sub
                 End If
 
-                If Not My.Computer.FileSystem.FileExists(noe) Then
-                    _mainForm.AlertBox.ShowAlert("File not found", "The file " + noe + " was not found.", AlertIcon.Stop, -1, -1, True)
+                If Not My.Computer.FileSystem.FileExists(filePath) Then
+                    _mainForm.AlertBox.ShowAlert("File not found", "The file " + filePath + " was not found.", AlertIcon.Stop, -1, -1, True)
                     _mainForm.Cursor = Cursors.Arrow
                     Exit Sub
                 End If
 
-                If DefProg Then
+                If withProgram Then
                     ' Builds the program path in quotes, a space, then the file path in quotes, for
                     ' example "C:\Program Files\viewer.exe" "D:\docs\a.pdf".
-                    myNewProcess = """" + app_path + """ """ + noe + """"
-                    Shell(myNewProcess, AppWinStyle.NormalFocus)
+                    commandLine = """" + programPath + """ """ + filePath + """"
+                    Shell(commandLine, AppWinStyle.NormalFocus)
                 Else
                     ' Explorer opens the containing folder, not the file itself.
-                    Process.Start("explorer.exe", """" + _mainForm.library.GetFolderPath(CStr(_mainForm.library.links.GetParentId())) + """")
+                    Process.Start("explorer.exe", """" + _mainForm.library.GetFolderPath(_mainForm.library.links.GetParentId()) + """")
                 End If
 
             End If

@@ -119,7 +119,7 @@ Friend NotInheritable Class ReloadWorker
     ''' </summary>
     Friend Sub ShowItems()
         Dim list As ListView = frm.lvw_File
-        Dim widths() As String = If(frm.SearchType.SelectedIndex = 5, frm.FileBrowser._fullSortKeys, frm.FileBrowser._compactSortKeys)
+        Dim widths() As String = If(frm.SearchType.SelectedIndex = 5, frm.FileBrowser._fullColumnWidths, frm.FileBrowser._compactColumnWidths)
         list.View = View.Details
         Dim headers() As String = {"Name", AppSettings.PathColumnText, "File Name", "File Size", "Last Accessed", "Flag", "Key"}
         list.Columns.Clear()
