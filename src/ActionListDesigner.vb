@@ -10,18 +10,18 @@ Friend NotInheritable Class ActionListDesigner
 		End Get
 	End Property
 
-	Dim _actlists As DesignerActionListCollection
+	Dim _actionLists As DesignerActionListCollection
 
 	Public Overrides ReadOnly Property ActionLists() As System.ComponentModel.Design.DesignerActionListCollection
 		Get
 			' Built on first request and cached, so every later smart-tag request reuses the same
 			' action list.
-			If (Me._actlists Is Nothing) Then
-				Me._actlists = New DesignerActionListCollection
-				Me._actlists.Add(New ComponentActions(Component))
+			If (Me._actionLists Is Nothing) Then
+				Me._actionLists = New DesignerActionListCollection
+				Me._actionLists.Add(New ComponentActions(Component))
 			End If
 
-			Return Me._actlists
+			Return Me._actionLists
 		End Get
 	End Property
 

@@ -23,8 +23,8 @@ Friend NotInheritable Class EditorToolbar
     ''' Start and length of the last highlighted word, used to restore its colours; -1 until the
     ''' first match.
     ''' </summary>
-    Private ckey_Locationwordfind As Integer = -1
-    Private ckey_Locationwordfindlength As Integer = -1
+    Private lastHighlightStart As Integer = -1
+    Private lastHighlightLength As Integer = -1
     Friend Host As ScoopTheWeb.frmMain
 
     Public Sub New()
@@ -81,7 +81,7 @@ Friend NotInheritable Class EditorToolbar
         End Try
     End Sub
 
-    Friend Sub InvokeMainAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Friend Sub SaveAsText(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Host.TextFileMenu.SaveText()
         Catch ex As Exception
@@ -122,30 +122,29 @@ Friend NotInheritable Class EditorToolbar
         Try
             ' Column 6 of the first selected link holds the index; with nothing selected this
             ' throws and the outer Catch returns quietly, leaving pd as it was.
-            Dim index As String = Host.LinksArray.SelectedItems(0).SubItems(6).Text
-            Host.MakeSourceFiles.IndexArray.Extension_Load(CInt(index))
-            Dim strPath As String = Host.MakeSourceFiles.PathOfSourceFile(index)
-            Dim strFilePath As String = strPath & "." & Host.MakeSourceFiles.IndexArray.ExtensionName(2)
+            Dim index As String = Host.lvw_File.SelectedItems(0).SubItems(6).Text
+            Host.SourceFiles.Extensions.SelectLink(CInt(index))
+            Dim strPath As String = Host.SourceFiles.PathOfSourceFile(index)
+            Dim strFilePath As String = strPath & "." & Host.SourceFiles.Extensions.ExtensionName(2)
             If Not strFilePath Is Nothing Then
                 Try
-                    Dim str As String = Now.Ticks.ToString
                     ' Ticks give a new temp name per call; the wrapped text is written over this
                     ' copy, never the source file.
-                    Dim sr As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\" & str & Path.GetExtension(strFilePath).ToUpper
+                    Dim copyPath As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\" & Now.Ticks.ToString & Path.GetExtension(strFilePath).ToUpper
                     Try
-                        File.Copy(strFilePath, sr)
+                        File.Copy(strFilePath, copyPath)
 
-                        Dim allstring As String = Host.FindWriteIndex.ChangeFile(sr.ToUpper)
+                        Dim allstring As String = Host.FindWriteIndex.ReadText(copyPath.ToUpper)
 
-                        ' n3 counts characters since the last space, and newlines do not reset it.
-                        ' Once it passes 95, copying runs on to the next character outside A-Z
-                        ' that is not one of the symbols below, so ABC/DEF=GHI.TXT breaks before
-                        ' the dot.
-                        Dim n As Integer = 95
-                        Dim n3 As Integer = 0
-                        Dim str44 As String = String.Empty
+                        ' runLength counts characters since the last space, and newlines do not
+                        ' reset it. Once it passes 95, copying runs on to the next character outside
+                        ' A-Z that is not one of the symbols below, so ABC/DEF=GHI.TXT breaks
+                        ' before the dot.
+                        Dim maxRunLength As Integer = 95
+                        Dim runLength As Integer = 0
+                        Dim wrapped As String = String.Empty
                         For n4 As Integer = 0 To allstring.Length - 1
-                            If (n3 > n) Then
+                            If (runLength > maxRunLength) Then
                                 For n6 As Integer = n4 To allstring.Length - 1
                                     If allstring.Substring(n6, 1).ToUpper < "A" Or allstring.Substring(n6, 1).ToUpper > "Z" Then
                                         ' These symbols do not end a run; digits, spaces and other
@@ -162,37 +161,37 @@ Friend NotInheritable Class EditorToolbar
                                             Case "/"
                                             Case "="
                                             Case "?"
-                                            Case Else : str44 &= vbCrLf
+                                            Case Else : wrapped &= vbCrLf
                                                 n4 = n6
                                                 Exit For
                                         End Select
                                     End If
-                                    str44 &= allstring.Substring(n6, 1)
+                                    wrapped &= allstring.Substring(n6, 1)
                                 Next
                                 ' Without a break the run was copied to the end of the text.
-                                If Not str44.EndsWith(vbCrLf) Then Exit For
-                                n3 = 0
+                                If Not wrapped.EndsWith(vbCrLf) Then Exit For
+                                runLength = 0
                             End If
-                            If allstring.Substring(n4, 1) = " " Then n3 = 0
-                            str44 &= allstring.Substring(n4, 1)
-                            n3 += 1
+                            If allstring.Substring(n4, 1) = " " Then runLength = 0
+                            wrapped &= allstring.Substring(n4, 1)
+                            runLength += 1
                         Next
 
                         ' False overwrites the copy instead of appending to it.
-                        Dim sw As StreamWriter = New StreamWriter(sr, False)
+                        Dim sw As StreamWriter = New StreamWriter(copyPath, False)
                         Try
-                            sw.WriteLine(str44)
+                            sw.WriteLine(wrapped)
                         Catch ex As Exception
                         Finally
                             sw.Close()
                             sw.Dispose()
                         End Try
                     Catch ex As Exception
-                        Host.Alerts1.ShowAlert("File would not be copied. Error: ", ex.Message & "'", Alerts.AlertIcon.Critical, -1, -1, True)
+                        Host.AlertBox.ShowAlert("File would not be copied. Error: ", ex.Message & "'", Alerts.AlertIcon.Critical, -1, -1, True)
                     End Try
                     ' The reader stays open across PrintPage calls; the callers close it in their
                     ' Finally after printing or cancelling.
-                    streamToPrint = New StreamReader(sr)
+                    streamToPrint = New StreamReader(copyPath)
                     Try
                         printFont = New Font("Arial", 10)
                         ' A new PrintDocument per call keeps pd_PrintPage attached once.
@@ -210,7 +209,7 @@ Friend NotInheritable Class EditorToolbar
                     Finally
                     End Try
                 Catch ex As Exception
-                    Host.Alerts1.ShowAlert("File would not be copied. Error: ", ex.Message & "'", Alerts.AlertIcon.Critical, -1, -1, True)
+                    Host.AlertBox.ShowAlert("File would not be copied. Error: ", ex.Message & "'", Alerts.AlertIcon.Critical, -1, -1, True)
                 End Try
             End If
         Catch ex As Exception
@@ -324,42 +323,42 @@ Friend NotInheritable Class EditorToolbar
             SearchPosition = Host.RichTextBox1.SelectionStart
             If Host.RichTextBox1.SelectionLength > 0 Then SearchPosition += 2
             Dim foundword As Boolean = False
-            Dim ucase As String = Host.RichTextBox1.Text.ToUpper
-            For n As Integer = SearchPosition To ucase.Length - 1
+            Dim upperText As String = Host.RichTextBox1.Text.ToUpper
+            For n As Integer = SearchPosition To upperText.Length - 1
                 ' A word starts only at the start of the text or after a non-letter, so the rest of
                 ' a word the scan starts inside is passed over.
-                If n > 0 AndAlso ucase.Substring(n - 1, 1) >= "A" AndAlso ucase.Substring(n - 1, 1) <= "Z" Then Continue For
+                If n > 0 AndAlso upperText.Substring(n - 1, 1) >= "A" AndAlso upperText.Substring(n - 1, 1) <= "Z" Then Continue For
                 Dim separatedword As String = String.Empty
-                For n2 As Integer = n To ucase.Length
+                For n2 As Integer = n To upperText.Length
 
 
                     ' Only a run of A-Z ended by a non-letter or by the end of the text becomes a
                     ' word; when n itself is a non-letter the word is empty and n just moves on.
-                    If n2 = ucase.Length OrElse (ucase.Substring(n2, 1) < "A" Or ucase.Substring(n2, 1) > "Z") Then
-                        separatedword = ucase.Substring(n, n2 - n)
+                    If n2 = upperText.Length OrElse (upperText.Substring(n2, 1) < "A" Or upperText.Substring(n2, 1) > "Z") Then
+                        separatedword = upperText.Substring(n, n2 - n)
                         startWord = n
                         wordLength = separatedword.Length
                         Exit For
                     End If
                 Next
-                For i As Integer = 0 To Host.FindWriteIndex.strArray.Count - 1
-                    If separatedword.ToUpper = Host.FindWriteIndex.strArray(i).ToString.ToUpper Then
+                For i As Integer = 0 To Host.FindWriteIndex.Words.Count - 1
+                    If separatedword.ToUpper = Host.FindWriteIndex.Words(i).ToString.ToUpper Then
                         foundword = True
                         Exit For
                     End If
                 Next
                 If foundword = True Then
-                    If ckey_Locationwordfind > -1 Then
+                    If lastHighlightStart > -1 Then
                         ' The highlight spans one character on each side of the word: CAT at index
                         ' 10 gives start 9, length 5; at the start of the text it starts on the word.
                         ' The saved start and length rebuild that span to restore the old colours.
-                        Host.RichTextBox1.SelectionStart = Math.Max(ckey_Locationwordfind - 1, 0)
-                        Host.RichTextBox1.SelectionLength = ckey_Locationwordfind + ckey_Locationwordfindlength + 1 - Host.RichTextBox1.SelectionStart
+                        Host.RichTextBox1.SelectionStart = Math.Max(lastHighlightStart - 1, 0)
+                        Host.RichTextBox1.SelectionLength = lastHighlightStart + lastHighlightLength + 1 - Host.RichTextBox1.SelectionStart
                         Host.RichTextBox1.SelectionBackColor = AppSettings.TextBackColor
                         Host.RichTextBox1.SelectionColor = Color.White
                     End If
                     Host.RichTextBox1.SelectionStart = Math.Max(startWord - 1, 0)
-                    ckey_Locationwordfind = startWord
+                    lastHighlightStart = startWord
                     foundword = True
                     Host.RichTextBox1.SelectionLength = startWord + separatedword.Length + 1 - Host.RichTextBox1.SelectionStart
                     Host.RichTextBox1.SelectionBackColor = Color.Yellow
@@ -367,15 +366,15 @@ Friend NotInheritable Class EditorToolbar
                     ts_text_FindPrev.Enabled = True
                     Host.RichTextBox1.ScrollToCaret()
                     Host.PageTurner1.txtChange.Text = Host.RichTextBox1.GetLineFromCharIndex(startWord)
-                    ckey_Locationwordfindlength = separatedword.Length
+                    lastHighlightLength = separatedword.Length
                 End If
                 If separatedword <> String.Empty Then
                     ' Changing the For variable moves the scan: n becomes the character before the
                     ' next letter, so Next lands on that letter.
                     n = startWord + wordLength
-                    If n < ucase.Length - 1 Then
-                        For n2 = n + 1 To ucase.Length - 1
-                            If ucase.Substring(n2, 1).ToUpper >= "A" And ucase.Substring(n2, 1).ToUpper <= "Z" Then
+                    If n < upperText.Length - 1 Then
+                        For n2 = n + 1 To upperText.Length - 1
+                            If upperText.Substring(n2, 1).ToUpper >= "A" And upperText.Substring(n2, 1).ToUpper <= "Z" Then
                                 n = n2 - 1
                                 SearchPosition = n2 - 1
                                 Exit For
@@ -411,14 +410,14 @@ Friend NotInheritable Class EditorToolbar
                 Exit Sub
             End If
             Dim foundword As Boolean = False
-            Dim ucase As String = Host.RichTextBox1.Text.ToUpper
+            Dim upperText As String = Host.RichTextBox1.Text.ToUpper
             For n As Integer = SearchPosition To 0 Step -1
                 Dim separatedword As String = String.Empty
                 For n2 As Integer = n To 0 Step -1
 
 
-                    If ucase.Substring(n2, 1) < "A" Or ucase.Substring(n2, 1) > "Z" Then
-                        separatedword = ucase.Substring(n2 + 1, n - n2)
+                    If upperText.Substring(n2, 1) < "A" Or upperText.Substring(n2, 1) > "Z" Then
+                        separatedword = upperText.Substring(n2 + 1, n - n2)
                         ' Here startWord is the non-letter before the word, not its first letter
                         ' as in FindNext, so the selection at 546 starts two characters before the
                         ' word and ends on its last letter.
@@ -428,29 +427,29 @@ Friend NotInheritable Class EditorToolbar
                     End If
                 Next
                 If separatedword = String.Empty Then Continue For
-                For i As Integer = 0 To Host.FindWriteIndex.strArray.Count - 1
-                    If separatedword.ToUpper = Host.FindWriteIndex.strArray(i).ToString.ToUpper Then
+                For i As Integer = 0 To Host.FindWriteIndex.Words.Count - 1
+                    If separatedword.ToUpper = Host.FindWriteIndex.Words(i).ToString.ToUpper Then
                         foundword = True
                         Exit For
                     End If
                 Next
                 If foundword = True Then
-                    If ckey_Locationwordfind > -1 Then
-                        Host.RichTextBox1.SelectionStart = Math.Max(ckey_Locationwordfind - 1, 0)
-                        Host.RichTextBox1.SelectionLength = ckey_Locationwordfind + ckey_Locationwordfindlength + 1 - Host.RichTextBox1.SelectionStart
+                    If lastHighlightStart > -1 Then
+                        Host.RichTextBox1.SelectionStart = Math.Max(lastHighlightStart - 1, 0)
+                        Host.RichTextBox1.SelectionLength = lastHighlightStart + lastHighlightLength + 1 - Host.RichTextBox1.SelectionStart
 
                         Host.RichTextBox1.SelectionBackColor = AppSettings.TextBackColor
                         Host.RichTextBox1.SelectionColor = Color.White
                     End If
                     Host.RichTextBox1.SelectionStart = startWord - 1
-                    ckey_Locationwordfind = startWord
+                    lastHighlightStart = startWord
                     Host.RichTextBox1.SelectionLength = separatedword.Length + 2
                     Host.RichTextBox1.SelectionBackColor = Color.Yellow
                     Host.RichTextBox1.SelectionColor = Color.Black
                     ts_text_FindPrev.Enabled = True
                     Host.RichTextBox1.ScrollToCaret()
                     Host.PageTurner1.txtChange.Text = Host.RichTextBox1.GetLineFromCharIndex(startWord)
-                    ckey_Locationwordfindlength = separatedword.Length
+                    lastHighlightLength = separatedword.Length
                 End If
                 If separatedword <> String.Empty Then
 
@@ -458,14 +457,14 @@ Friend NotInheritable Class EditorToolbar
                     ' on the delimiter; Step -1 then resumes just before it.
                     n = startWord - 1
 
-                    If n < ucase.Length - 1 Then
-                        For n2 = n + 1 To ucase.Length - 1
-                            If ucase.Substring(n2, 1).ToUpper >= "A" And ucase.Substring(n2, 1).ToUpper <= "Z" Then
+                    If n < upperText.Length - 1 Then
+                        For n2 = n + 1 To upperText.Length - 1
+                            If upperText.Substring(n2, 1).ToUpper >= "A" And upperText.Substring(n2, 1).ToUpper <= "Z" Then
                                 n = n2 - 1
                                 SearchPosition = n2 - 1
                                 Exit For
                             End If
-                            If ucase.Length - 1 = n2 Then
+                            If upperText.Length - 1 = n2 Then
                                 ts_text_Findnext.Enabled = False
                                 foundword = True
                             End If
@@ -496,7 +495,7 @@ Friend NotInheritable Class EditorToolbar
         End Try
     End Sub
 
-    Private Sub ts_text_Find_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ts.KeyDown
+    Private Sub ts_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ts.KeyDown
         Try
 
         Catch ex As Exception

@@ -7,8 +7,8 @@ Friend NotInheritable Class MainFormHandle
 
     Private mainForm As ScoopTheWeb.frmMain
 
-    Public Sub New(ByVal e As ScoopTheWeb.frmMain)
-        Me.mainForm = e
+    Public Sub New(ByVal mainForm As ScoopTheWeb.frmMain)
+        Me.mainForm = mainForm
     End Sub
 
 End Class

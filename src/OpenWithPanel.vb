@@ -15,7 +15,7 @@ Public NotInheritable Class OpenWithPanel
     ''' Set True by ItemChecked when a ticked row matched an action record, and reset on every
     ''' selection change. DoubleClick reads it to tell that the double-click changed the tick.
     ''' </summary>
-    Private bolCancel As Boolean = False
+    Private tickChanged As Boolean = False
 
     Public Sub New()
         MyBase.New()
@@ -125,13 +125,13 @@ Public NotInheritable Class OpenWithPanel
         Try
             ' Rows are matched to records by the program name in column 1. Only the first record
             ' with that name is changed.
-            Dim str As String = e.Item.SubItems(1).Text
+            Dim programName As String = e.Item.SubItems(1).Text
 
             For i = 0 To frm.Actions.collActions.Count - 1
 
                 frm.Actions.collActions.MoveTo(i)
 
-                If frm.Actions.collActions.Item(1) = str Then
+                If frm.Actions.collActions.Item(1) = programName Then
                     If e.Item.Checked Then
                         ' The tick is stored in field 5 as "1", or as an empty string when
                         ' cleared.
@@ -141,7 +141,7 @@ Public NotInheritable Class OpenWithPanel
                     End If
                     ' Nothing is saved here. The change is written to Actions.xml only by
                     ' DoubleClick.
-                    bolCancel = True
+                    tickChanged = True
                     Exit For
                 End If
 
@@ -157,7 +157,7 @@ Public NotInheritable Class OpenWithPanel
         End Try
     End Sub
     Private Sub cmd_Modify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Modify.Click
-        Dim str As String
+        Dim programName As String
 
         Try
             ' Resetting the position to -1 first means that with no records Current stays -1, so
@@ -165,13 +165,13 @@ Public NotInheritable Class OpenWithPanel
             frm.Actions.collActions.MoveTo(-1)
             ' With no row selected this throws, and the swallowed exception leaves the panel
             ' unchanged.
-            str = lvw_OpenWith.SelectedItems.Item(0).SubItems(1).Text
+            programName = lvw_OpenWith.SelectedItems.Item(0).SubItems(1).Text
 
             For i = 0 To frm.Actions.collActions.Count - 1
 
                 frm.Actions.collActions.MoveTo(i)
 
-                If frm.Actions.collActions.Item(1) = str Then
+                If frm.Actions.collActions.Item(1) = programName Then
                     Exit For
                 End If
 
@@ -190,24 +190,24 @@ Public NotInheritable Class OpenWithPanel
 
             ' Setting Checked back to its old state fires ItemChecked again, which rewrites field
             ' 5 to match. The result is then saved.
-            If bolCancel Then
+            If tickChanged Then
 
                 CheckedStatus = lvw_OpenWith.SelectedItems.Item(0).Checked
                 lvw_OpenWith.SelectedItems.Item(0).Checked = Not CheckedStatus
 
-                Dim str As String = lvw_OpenWith.SelectedItems.Item(0).SubItems(1).Text
+                Dim programName As String = lvw_OpenWith.SelectedItems.Item(0).SubItems(1).Text
 
                 For i = 0 To frm.Actions.collActions.Count - 1
 
                     frm.Actions.collActions.MoveTo(i)
 
-                    If frm.Actions.collActions.Item(1) = str Then
+                    If frm.Actions.collActions.Item(1) = programName Then
                         If lvw_OpenWith.SelectedItems.Item(0).Checked Then
                             frm.Actions.collActions.Item(5) = "1"
                         Else
                             frm.Actions.collActions.Item(5) = ""
                         End If
-                        bolCancel = True
+                        tickChanged = True
                         Exit For
                     End If
 
@@ -224,15 +224,15 @@ Public NotInheritable Class OpenWithPanel
         End Try
     End Sub
     Private Sub lvw_OpenWith_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvw_OpenWith.SelectedIndexChanged
-        bolCancel = False
+        tickChanged = False
     End Sub
     Private Sub cmd_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Delete.Click
         Try
-            Dim str As String
+            Dim programName As String
             Dim selectedItem As ListViewItem
 
             selectedItem = lvw_OpenWith.SelectedItems(0)
-            str = selectedItem.SubItems(1).Text
+            programName = selectedItem.SubItems(1).Text
 
             ' A non-empty column 4 marks a native action.
             If selectedItem.SubItems(4).Text <> String.Empty Then
@@ -249,7 +249,7 @@ Public NotInheritable Class OpenWithPanel
                 For i = 0 To frm.Actions.collActions.Count - 1
                     frm.Actions.collActions.MoveTo(i)
 
-                    If frm.Actions.collActions.Item(1) = str Then
+                    If frm.Actions.collActions.Item(1) = programName Then
 
                         frm.Actions.collActions.Records.RemoveCurrent()
                         frm.Actions.collActions.Records.Renumber()
@@ -267,13 +267,13 @@ Public NotInheritable Class OpenWithPanel
                 frm.Actions.SaveActions(False, "Actions.xml")
                 frm.Actions.collActions.View.Update()
 
-                ' The check boxes of _DropQueueBox are set again from its column 5, ticked when
+                ' The check boxes of OpenWithPanel1 are set again from its column 5, ticked when
                 ' that column is non-empty.
-                For r = 0 To frm._DropQueueBox.lvw_OpenWith.Items.Count - 1
-                    If frm._DropQueueBox.lvw_OpenWith.Items.Item(r).SubItems(5).Text <> String.Empty Then
-                        frm._DropQueueBox.lvw_OpenWith.Items.Item(r).Checked = True
+                For r = 0 To frm.OpenWithPanel1.lvw_OpenWith.Items.Count - 1
+                    If frm.OpenWithPanel1.lvw_OpenWith.Items.Item(r).SubItems(5).Text <> String.Empty Then
+                        frm.OpenWithPanel1.lvw_OpenWith.Items.Item(r).Checked = True
                     Else
-                        frm._DropQueueBox.lvw_OpenWith.Items.Item(r).Checked = False
+                        frm.OpenWithPanel1.lvw_OpenWith.Items.Item(r).Checked = False
                     End If
                 Next
 

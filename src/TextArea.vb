@@ -51,7 +51,7 @@ Friend NotInheritable Class FindWordDialog
     Friend Sub ShowFor(ByVal frm As ScoopTheWeb.frmMain)
         Dim word As String = InputBox("Word to find:", "Find Word")
         If word = String.Empty Then Exit Sub
-        frm.FindWriteIndex.strArray.Add(word)
+        frm.FindWriteIndex.Words.Add(word)
         frm.EditorToolbar1.ts_text_Findnext.Enabled = True
         frm.EditorToolbar1.FindNext(Nothing, Nothing)
     End Sub
@@ -63,10 +63,10 @@ End Class
 ''' </summary>
 Friend NotInheritable Class FindWriteIndex
 
-    Friend ReadOnly strArray As New ArrayList()
+    Friend ReadOnly Words As New ArrayList()
 
     ''' <summary>The text of the file.</summary>
-    Friend Function ChangeFile(ByVal path As String) As String
+    Friend Function ReadText(ByVal path As String) As String
         Return File.ReadAllText(path)
     End Function
 
@@ -74,16 +74,16 @@ End Class
 
 ''' <summary>
 ''' Finds the source file of a link, for printing: its folder path and file name without the
-''' extension, which IndexArray gives.
+''' extension, which Extensions gives.
 ''' </summary>
 Friend NotInheritable Class SourceFileLocator
 
     Private ReadOnly _library As LinkLibrary
-    Friend ReadOnly IndexArray As LinkExtensions
+    Friend ReadOnly Extensions As LinkExtensions
 
     Public Sub New(ByVal library As LinkLibrary)
         _library = library
-        IndexArray = New LinkExtensions(library)
+        Extensions = New LinkExtensions(library)
     End Sub
 
     ''' <summary>The link's folder path and file name, without the extension; index is its row key.</summary>
@@ -107,7 +107,7 @@ Friend NotInheritable Class LinkExtensions
     End Sub
 
     ''' <summary>Takes the link with that row key for ExtensionName.</summary>
-    Friend Sub Extension_Load(ByVal row As Integer)
+    Friend Sub SelectLink(ByVal row As Integer)
         _row = row
     End Sub
 

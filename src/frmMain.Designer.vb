@@ -40,7 +40,7 @@ Namespace ScoopTheWeb
             Me.RichTextBox1 = New System.Windows.Forms.RichTextBox
             Me.PageTurner1 = New PageTurner
             Me.EditorToolbar1 = New EditorToolbar
-            Me._DropQueueBox = New OpenWithPanel
+            Me.OpenWithPanel1 = New OpenWithPanel
             Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
             Me.StatusLabel = New System.Windows.Forms.ToolStripStatusLabel
             Me.KeyStateLabel = New System.Windows.Forms.ToolStripStatusLabel
@@ -156,7 +156,7 @@ Namespace ScoopTheWeb
             Me.TextSplit.Panel1.Controls.Add(Me.RichTextBox1)
             Me.TextSplit.Panel1.Controls.Add(Me.PageTurner1)
             Me.TextSplit.Panel1.Controls.Add(Me.EditorToolbar1)
-            Me.TextSplit.Panel2.Controls.Add(Me._DropQueueBox)
+            Me.TextSplit.Panel2.Controls.Add(Me.OpenWithPanel1)
             Me.TextSplit.Size = New System.Drawing.Size(816, 322)
             Me.TextSplit.SplitterDistance = 380
             '
@@ -180,10 +180,10 @@ Namespace ScoopTheWeb
             Me.EditorToolbar1.Name = "EditorToolbar1"
             Me.EditorToolbar1.Size = New System.Drawing.Size(380, 40)
             '
-            '_DropQueueBox
+            'OpenWithPanel1
             '
-            Me._DropQueueBox.Dock = System.Windows.Forms.DockStyle.Fill
-            Me._DropQueueBox.Name = "_DropQueueBox"
+            Me.OpenWithPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+            Me.OpenWithPanel1.Name = "OpenWithPanel1"
             '
             'StatusStrip1
             '
@@ -259,7 +259,7 @@ Namespace ScoopTheWeb
         Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
         Friend WithEvents PageTurner1 As PageTurner
         Friend WithEvents EditorToolbar1 As EditorToolbar
-        Friend WithEvents _DropQueueBox As OpenWithPanel
+        Friend WithEvents OpenWithPanel1 As OpenWithPanel
         Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
         Friend WithEvents StatusLabel As System.Windows.Forms.ToolStripStatusLabel
         Friend WithEvents KeyStateLabel As System.Windows.Forms.ToolStripStatusLabel

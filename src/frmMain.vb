@@ -40,7 +40,7 @@ Namespace ScoopTheWeb
         Friend ReadOnly FindWriteIndex As New FindWriteIndex()
         Friend ReadOnly TextFileMenu As TextFileMenu
         Friend ReadOnly ToolbarActions As ToolbarActions
-        Friend ReadOnly MakeSourceFiles As SourceFileLocator
+        Friend ReadOnly SourceFiles As SourceFileLocator
         Friend ReadOnly clsRegistry As New RegistryStore()
         Friend ReadOnly clsLicense As LicenseState
         Friend ReadOnly clsBrowsers As BrowserState
@@ -50,20 +50,20 @@ Namespace ScoopTheWeb
 
         Public Sub New()
             InitializeComponent()
-            Actions = New ActionStore(_DropQueueBox.lvw_OpenWith)
+            Actions = New ActionStore(OpenWithPanel1.lvw_OpenWith)
             frmChildAddAction = New frmChildAddAction(Me)
             listPainter = New ListPainter(Me)
             statusHelper = New StatusHelper(Me)
             listHelper = New ListHelper(Me)
             TextFileMenu = New TextFileMenu(Me)
             ToolbarActions = New ToolbarActions(Me)
-            MakeSourceFiles = New SourceFileLocator(library)
+            SourceFiles = New SourceFileLocator(library)
             clsLicense = New LicenseState(Me)
             clsBrowsers = New BrowserState(Me)
 
             FileBrowser.SetMainForm(Me)
             EditorToolbar1.SetHost(Me)
-            _DropQueueBox.SetMainForm(Me)
+            OpenWithPanel1.SetMainForm(Me)
             ActivationView1.SetMainForm(Me)
             library.clipboard.PasteItem = FileBrowser.mnu_File_Paste
             library.clipboard.View.Reload(True)
@@ -87,18 +87,6 @@ Namespace ScoopTheWeb
             End Get
         End Property
 
-        Friend ReadOnly Property LinksArray As ListView
-            Get
-                Return FileBrowser.lvw_File
-            End Get
-        End Property
-
-        Friend ReadOnly Property Alerts1 As AlertDialog
-            Get
-                Return AlertBox
-            End Get
-        End Property
-
         Friend ReadOnly Property clsMsg As AlertDialog
             Get
                 Return AlertBox
@@ -110,12 +98,6 @@ Namespace ScoopTheWeb
             Get
                 Dim page As ViewPage = CType(ViewTabs.SelectedTab, ViewPage)
                 Return If(page Is Nothing, AppSettings.ViewMode.None, page.Mode)
-            End Get
-        End Property
-
-        Friend ReadOnly Property navigationView As AppSettings.ViewMode
-            Get
-                Return currentView
             End Get
         End Property
 #End Region

@@ -14,7 +14,7 @@ Public Class OpenWithTests
     End Function
 
     Private Shared Function Rows(ByVal frm As ScoopTheWeb.frmMain) As String()
-        Return frm._DropQueueBox.lvw_OpenWith.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text & If(i.Checked, "+", "")).ToArray()
+        Return frm.OpenWithPanel1.lvw_OpenWith.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text & If(i.Checked, "+", "")).ToArray()
     End Function
 
     Private Shared Sub AnswerAction(ByVal program As String, ByVal path As String, ByVal arguments As String)
@@ -31,7 +31,7 @@ Public Class OpenWithTests
     Public Sub ThePanelListsTheSavedActionsWithTheirTicks()
         Using frm = OpenMainWindow(ActionsFile("Viewer|/bin/viewer|-a||1", "Editor|/bin/editor|||"))
             Assert.Equal({"Viewer+", "Editor"}, Rows(frm))
-            Assert.Equal("-a", frm._DropQueueBox.lvw_OpenWith.Items(0).SubItems(3).Text)
+            Assert.Equal("-a", frm.OpenWithPanel1.lvw_OpenWith.Items(0).SubItems(3).Text)
         End Using
     End Sub
 
@@ -39,7 +39,7 @@ Public Class OpenWithTests
     Public Sub NewAddsAnActionThatIsThereAfterARestart()
         Using frm = OpenMainWindow(ActionsFile("Viewer|/bin/viewer|||"))
             AnswerAction("Editor", "/bin/editor", "-n")
-            frm._DropQueueBox.cmd_New.InnerButton.PerformClick()
+            frm.OpenWithPanel1.cmd_New.InnerButton.PerformClick()
             Assert.Equal({"Viewer", "Editor"}, Rows(frm))
         End Using
         Using again As New ScoopTheWeb.frmMain()
@@ -53,10 +53,10 @@ Public Class OpenWithTests
     <Fact>
     Public Sub ModifyAndADoubleClickChangeTheAction()
         Using frm = OpenMainWindow(ActionsFile("Viewer|/bin/viewer|||", "Editor|/bin/editor|||"))
-            Dim list = frm._DropQueueBox.lvw_OpenWith
+            Dim list = frm.OpenWithPanel1.lvw_OpenWith
             list.Items(1).Selected = True
             AnswerAction("Editor", "/usr/bin/editor", "-x")
-            frm._DropQueueBox.cmd_Modify.InnerButton.PerformClick()
+            frm.OpenWithPanel1.cmd_Modify.InnerButton.PerformClick()
             Assert.Equal({"2", "Editor", "/usr/bin/editor", "-x", "", ""}, Saved()(1))
 
             list.Items(0).Selected = True
@@ -70,21 +70,21 @@ Public Class OpenWithTests
     <Fact>
     Public Sub DeleteAsksRemovesAndRenumbersButRefusesANativeAction()
         Using frm = OpenMainWindow(ActionsFile("Viewer|/bin/viewer|||", "Native|/bin/native||1|", "Editor|/bin/editor|||"))
-            Dim list = frm._DropQueueBox.lvw_OpenWith
+            Dim list = frm.OpenWithPanel1.lvw_OpenWith
             list.Items(1).Selected = True
             Dim alert = AnswerAlert()
-            frm._DropQueueBox.cmd_Delete.InnerButton.PerformClick()
+            frm.OpenWithPanel1.cmd_Delete.InnerButton.PerformClick()
             Assert.Equal("Information", alert())
             Assert.Equal(3, Rows(frm).Length)
 
             list.Items(0).Selected = True
             Answer(Sub(d) CType(d, AlertDialog).NoButton.PerformClick())
-            frm._DropQueueBox.cmd_Delete.InnerButton.PerformClick()
+            frm.OpenWithPanel1.cmd_Delete.InnerButton.PerformClick()
             Assert.Equal(3, Rows(frm).Length)
 
             list.Items(0).Selected = True
             Answer(Sub(d) CType(d, AlertDialog).YesButton.PerformClick())
-            frm._DropQueueBox.cmd_Delete.InnerButton.PerformClick()
+            frm.OpenWithPanel1.cmd_Delete.InnerButton.PerformClick()
             Assert.Equal({"Native", "Editor"}, Rows(frm))
             Assert.Equal({"1", "2"}, Saved().Select(Function(r) r(0)))
             Assert.Equal({"Native", "Editor"}, Saved().Select(Function(r) r(1)))
@@ -94,13 +94,13 @@ Public Class OpenWithTests
     <Fact>
     Public Sub ATickIsSavedByTheDoubleClickThatFollowsIt()
         Using frm = OpenMainWindow(ActionsFile("Viewer|/bin/viewer|||"))
-            Dim item = frm._DropQueueBox.lvw_OpenWith.Items(0)
+            Dim item = frm.OpenWithPanel1.lvw_OpenWith.Items(0)
             item.Selected = True
             item.Checked = True
             ' The double-click's own toggle, which the panel takes back.
             item.Checked = False
             Answer(Sub(d) d.CancelButton.PerformClick())
-            Raise(frm._DropQueueBox.lvw_OpenWith, "OnDoubleClick", EventArgs.Empty)
+            Raise(frm.OpenWithPanel1.lvw_OpenWith, "OnDoubleClick", EventArgs.Empty)
             Assert.True(item.Checked)
             Assert.Equal("1", Saved()(0)(5))
         End Using

@@ -43,7 +43,7 @@ Public Class TextAreaTests
         Using frm = WithText(OpenMainWindow())
             AnswerText("cat")
             frm.EditorToolbar1.ts_text_Find.PerformClick()
-            Assert.Equal({"cat"}, frm.FindWriteIndex.strArray.Cast(Of String))
+            Assert.Equal({"cat"}, frm.FindWriteIndex.Words.Cast(Of String))
             Assert.Equal(" cat ", frm.RichTextBox1.SelectedText)
             Assert.Equal("0", frm.PageTurner1.txtChange.Text)
         End Using
@@ -53,8 +53,8 @@ Public Class TextAreaTests
     Public Sub FindNextAndPrevStepThroughTheWordsAndStopAtTheEnd()
         Using frm = WithText(OpenMainWindow())
             Dim toolbar = frm.EditorToolbar1
-            frm.FindWriteIndex.strArray.Add("CAT")
-            frm.FindWriteIndex.strArray.Add("dog")
+            frm.FindWriteIndex.Words.Add("CAT")
+            frm.FindWriteIndex.Words.Add("dog")
             Dim lines As New List(Of String)
             For i = 1 To 4
                 toolbar.FindNext(Nothing, EventArgs.Empty)
@@ -73,8 +73,8 @@ Public Class TextAreaTests
 
             ' From the caret at the start the first word is found, and the rest of a found word is
             ' no word of its own.
-            frm.FindWriteIndex.strArray.Clear()
-            frm.FindWriteIndex.strArray.AddRange({"the", "he"})
+            frm.FindWriteIndex.Words.Clear()
+            frm.FindWriteIndex.Words.AddRange({"the", "he"})
             frm.RichTextBox1.Select(0, 0)
             Dim starts As New List(Of Integer)
             For i = 1 To 3
