@@ -115,11 +115,7 @@ Friend Module AppSettings
     Private Function ReadEncrypted(ByVal registry As RegistryStore, ByVal name As String) As String
         Dim value As String = registry.LoadVariable(name)
         If value = String.Empty Then Return String.Empty
-        Try
-            Return UrlSafeCipher.UrlSafeDecrypt(value)
-        Catch ex As Exception
-            Return String.Empty
-        End Try
+        Return UrlSafeCipher.UrlSafeDecrypt(value)
     End Function
 
     Friend Function GetVersionNameDots() As String
